@@ -257,6 +257,7 @@ Partial Class internettv
         Me.ForeColor = System.Drawing.Color.White
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Name = "internettv"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "FreeIPTV Internet TV Player"
         CType(Me.InternettvPlayer, System.ComponentModel.ISupportInitialize).EndInit()
         Me.StatusStrip1.ResumeLayout(False)
