@@ -108,11 +108,11 @@ Public Class internettv
 
                 Case 27 'escape key pressed
                     InternettvPlayer.fullScreen = False
-                    ' Playback stops on every Escape, including one that only hides the guide.
-                    InternettvPlayer.URL = ""
                     If pnlGuide.Visible = True Then
                         pnlGuide.Visible = False
                     Else
+                        ' Playback stops only when Escape leaves the screen, as in FormClosed.
+                        InternettvPlayer.URL = ""
                         Me.Dispose()
                         intro.Location = Me.Location
                         intro.Show()
