@@ -39,10 +39,14 @@ Public MustInherit Class FormsTest
         Dim menu As intro = pelmeRo.My.Forms.intro
         menu.Show()
         menu.tmrLoadLogos.Enabled = False
-        For Each button As Button In {menu.btnInternetTV, menu.btnInternetRadio, menu.btnOnDemand, menu.btnLearning}
+        For Each button As Button In SectionButtons(menu)
             button.Enabled = True
         Next
         Return menu
+    End Function
+
+    Protected Shared Function SectionButtons(ByVal menu As intro) As Button()
+        Return {menu.btnInternetTV, menu.btnInternetRadio, menu.btnOnDemand, menu.btnLearning}
     End Function
 
     ''' <summary>A catalogue of two TV categories, one with two subcategories, and a radio channel.</summary>

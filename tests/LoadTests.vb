@@ -28,10 +28,6 @@ Public Class LoadTests
             c.length, c.stars, c.rated, c.dateadded, c.dateupdated, c.login, c.password, c.description}
     End Function
 
-    Private Shared Function SectionButtons(ByVal menu As intro) As Button()
-        Return {menu.btnInternetTV, menu.btnInternetRadio, menu.btnOnDemand, menu.btnLearning}
-    End Function
-
     ''' <summary>Shows the menu and runs the message loop until its timer has loaded the catalogue.</summary>
     Private Shared Function LoadMenu() As intro
         Dim menu As intro = pelmeRo.My.Forms.intro
