@@ -15,22 +15,26 @@ Public Module ContentServer
     Public Sub Serve(ByVal listener As TcpListener, ByVal folder As String)
         Do
             Using client As TcpClient = listener.AcceptTcpClient(), stream As NetworkStream = client.GetStream()
-                Dim reader As New StreamReader(stream, Encoding.ASCII)
-                Dim request() As String = Split(reader.ReadLine(), " ")
-                Do While reader.ReadLine() <> ""
-                Loop
-                ' An absolute URL from a proxy client, or a plain path; dot segments are removed.
-                Dim urlPath As String = New Uri(New Uri("http://localhost/"), request(1)).AbsolutePath
-                Dim fileName As String = Path.Combine(folder, Uri.UnescapeDataString(urlPath).TrimStart("/"c))
-                Dim body() As Byte = Encoding.ASCII.GetBytes("Not found")
-                Dim status As String = "404 Not Found"
-                If request(0) = "GET" AndAlso File.Exists(fileName) Then
-                    body = File.ReadAllBytes(fileName)
-                    status = "200 OK"
-                End If
-                Dim head() As Byte = Encoding.ASCII.GetBytes("HTTP/1.0 " & status & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
-                stream.Write(head, 0, head.Length)
-                stream.Write(body, 0, body.Length)
+                Try
+                    Dim reader As New StreamReader(stream, Encoding.ASCII)
+                    Dim request() As String = Split(reader.ReadLine(), " ")
+                    Do While reader.ReadLine() <> ""
+                    Loop
+                    ' An absolute URL from a proxy client, or a plain path; dot segments are removed.
+                    Dim urlPath As String = New Uri(New Uri("http://localhost/"), request(1)).AbsolutePath
+                    Dim fileName As String = Path.Combine(folder, Uri.UnescapeDataString(urlPath).TrimStart("/"c))
+                    Dim body() As Byte = Encoding.ASCII.GetBytes("Not found")
+                    Dim status As String = "404 Not Found"
+                    If request(0) = "GET" AndAlso File.Exists(fileName) Then
+                        body = File.ReadAllBytes(fileName)
+                        status = "200 OK"
+                    End If
+                    Dim head() As Byte = Encoding.ASCII.GetBytes("HTTP/1.0 " & status & vbCrLf & "Content-Length: " & body.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
+                    stream.Write(head, 0, head.Length)
+                    stream.Write(body, 0, body.Length)
+                Catch ex As Exception
+                    ' A client that drops or garbles its request loses only its own connection.
+                End Try
             End Using
         Loop
     End Sub
