@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Base of the tests that open the program's forms: each test runs in a scratch working folder,
-''' and afterwards every form is closed and the catalogue emptied.
+''' and afterwards every form is closed, the catalogue emptied and the folder deleted.
 ''' </summary>
 Public MustInherit Class FormsTest
     Implements IDisposable
@@ -18,6 +18,7 @@ Public MustInherit Class FormsTest
         Next
         Array.Clear(ChannelArray, 0, ChannelArray.Length)
         maxchannels = 0
+        IO.Directory.Delete(workFolder, True)
     End Sub
 
     ''' <summary>Feeds a key to a form's ProcessCmdKey, which sees every key first.</summary>

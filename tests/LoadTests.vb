@@ -1,7 +1,7 @@
 Public Class LoadTests
     Inherits FormsTest
 
-    Private ReadOnly serverFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+    Private ReadOnly serverFolder As String = IO.Path.Combine(workFolder, "server")
 
     ''' <summary>Serves the catalogue and the logos of the named channels on this machine.</summary>
     Private Sub Serve(ByVal catalogue As String, ByVal ParamArray logos() As String)
