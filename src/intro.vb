@@ -28,12 +28,13 @@ Public Class intro
     Private Sub tmrLoadLogos_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrLoadLogos.Tick
         Dim myclient As New Net.WebClient
         Dim line As String
+        Dim sr As System.IO.StreamReader = Nothing
         line = "not done"
 
         Try
             ' Download a File
             myclient.DownloadFile("http://www.tvportal.example/content/freeiptv.csv", "freeiptv.csv")
-            Dim sr As New System.IO.StreamReader("freeiptv.csv")
+            sr = New System.IO.StreamReader("freeiptv.csv")
             Dim lines() As String
 
             ProgressBar1.Maximum = 100
@@ -118,7 +119,13 @@ Public Class intro
             btnLearning.Enabled = True
             SoundPlayer.URL = "http://www.tvportal.example/content/program/welcome.wav"
         Catch exe As Exception
+            ' The modal box runs the message loop, so the timer waits until it is closed.
+            tmrLoadLogos.Enabled = False
             MsgBox(exe.ToString)
+            tmrLoadLogos.Enabled = True
+        Finally
+            ' A reader left open would keep the next try from downloading the catalogue again.
+            If sr IsNot Nothing Then sr.Close()
         End Try
 
 

@@ -70,19 +70,21 @@ Public Class LoadTests
         closed.Start()
         WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", CType(closed.LocalEndpoint, IPEndPoint).Port)
         closed.Stop()
-        ' The error box is modal, so this timer closes it and brings the server up.
-        Dim errorsShown As Integer
+        ' The error box is modal, so this timer closes it. After the first error the server serves
+        ' a row without a comma, and after the second the whole catalogue.
+        Dim errorsShown As New List(Of Form)
         Dim closer As New Timer With {.Interval = 20, .Enabled = True}
         AddHandler closer.Tick, Sub()
-                                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) Not TypeOf f Is intro).ToList()
-                                        If errorsShown = 0 Then Serve(Row(1, "NEWS1"), "NEWS1")
-                                        errorsShown += 1
+                                    For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) Not TypeOf f Is intro AndAlso Not errorsShown.Contains(f)).ToList()
+                                        errorsShown.Add(box)
+                                        If errorsShown.Count = 1 Then Serve("broken" & vbCrLf)
+                                        If errorsShown.Count = 2 Then Serve(Row(1, "NEWS1"), "NEWS1")
                                         box.Close()
                                     Next
                                 End Sub
         Dim menu As intro = LoadMenu()
         closer.Dispose()
-        Assert.True(errorsShown > 0)
+        Assert.Equal(2, errorsShown.Count)
         Assert.False(menu.tmrLoadLogos.Enabled)
         Assert.Equal("NEWS1", ChannelArray(1).channelname)
     End Sub
