@@ -165,9 +165,14 @@ Public Class internettv
                             InternettvPlayer.URL = ChannelArray(CShort(test(0))).medialink
                             ' The logo is read from a file named after the channel plus ".BMP",
                             ' relative to the current directory. If that file cannot be opened,
-                            ' the exception jumps to the Catch after the stream URL is already
-                            ' set, so the labels below keep the previous channel.
-                            mitem = New Bitmap(ChannelArray(CShort(test(0))).channelname & ".BMP")
+                            ' the logo stays blank and the labels below still show the channel.
+                            Try
+                                mitem = New Bitmap(ChannelArray(CShort(test(0))).channelname & ".BMP")
+                            Catch ex As Exception
+                                mitem = Nothing
+                            End Try
+                            ' The previous logo is released so its file is not kept open.
+                            If imgLogo.Image IsNot Nothing Then imgLogo.Image.Dispose()
                             imgLogo.Image = mitem
                             lblChannelName.Text = ChannelArray(CShort(test(0))).channelname
                             lblLongname.Text = ChannelArray(CShort(test(0))).longname
@@ -214,7 +219,12 @@ Public Class internettv
                         Case 3
                             test2 = Split(lstItem.SelectedItem, ":")
                             InternettvPlayer.URL = ChannelArray(CShort(test2(0))).medialink
-                            mitem = New Bitmap(ChannelArray(CShort(test2(0))).channelname & ".BMP")
+                            Try
+                                mitem = New Bitmap(ChannelArray(CShort(test2(0))).channelname & ".BMP")
+                            Catch ex As Exception
+                                mitem = Nothing
+                            End Try
+                            If imgLogo.Image IsNot Nothing Then imgLogo.Image.Dispose()
                             imgLogo.Image = mitem
                             lblChannelName.Text = ChannelArray(CShort(test2(0))).channelname
                             lblLongname.Text = ChannelArray(CShort(test2(0))).longname

@@ -101,6 +101,15 @@ Public Class GuideTests
         Assert.Equal("http://NEWS3.example", guide.lblURL.Text)
         Assert.Equal("About NEWS3", guide.lblDescription.Text)
         Assert.False(guide.pnlGuide.Visible)
+
+        ' A channel whose logo is missing still plays with its details, and no logo.
+        IO.File.Delete("NEWS1.BMP")
+        Press(guide, Keys.Up)
+        Press(guide, key)
+        Assert.Equal("mms://media.example/NEWS1", guide.InternettvPlayer.URL)
+        Assert.Null(guide.imgLogo.Image)
+        Assert.Equal("NEWS1", guide.lblChannelName.Text)
+        Assert.False(guide.pnlGuide.Visible)
     End Sub
 
     <Fact>
