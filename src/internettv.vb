@@ -93,7 +93,7 @@ Public Class internettv
             ' keyData includes modifier bits, so these cases match only the bare key. Shift+F or
             ' Ctrl+arrow matches none of them.
             Select Case keyData
-                Case 70 ' F key pressed, fullscreen change
+                Case Keys.F ' fullscreen change
                     ' Fullscreen is only entered while a stream is playing. Leaving fullscreen
                     ' works in any state.
                     If InternettvPlayer.fullScreen = False Then
@@ -106,7 +106,7 @@ Public Class internettv
                         txtkey.Focus()
                     End If
 
-                Case 27 'escape key pressed
+                Case Keys.Escape
                     InternettvPlayer.fullScreen = False
                     If pnlGuide.Visible = True Then
                         pnlGuide.Visible = False
@@ -117,7 +117,7 @@ Public Class internettv
                         intro.Location = Me.Location
                         intro.Show()
                     End If
-                Case 13, 43 'enter key pressed
+                Case Keys.Enter, Keys.Execute
                     pnlGuide.Visible = True
                     Select Case menustate
                         Case 1
@@ -181,7 +181,7 @@ Public Class internettv
                             pnlGuide.Visible = False
                     End Select
                 ' Right does the same as Enter, so change the two branches together.
-                Case 39 'right key pressed
+                Case Keys.Right
                     pnlGuide.Visible = True
                     Select Case menustate
                         Case 1
@@ -233,7 +233,7 @@ Public Class internettv
                             pnlGuide.Visible = False
                     End Select
 
-                Case 37 'left key pressed
+                Case Keys.Left
                     pnlGuide.Visible = True
                     Select Case menustate
                         Case 1
@@ -252,7 +252,7 @@ Public Class internettv
 
                     End Select
 
-                Case 38 'up key pressed
+                Case Keys.Up
                     ' Any arrow key also reopens a hidden guide.
                     pnlGuide.Visible = True
                     Select Case menustate
@@ -276,7 +276,7 @@ Public Class internettv
 
                     End Select
 
-                Case 40 'Down Key Pressed
+                Case Keys.Down
                     pnlGuide.Visible = True
                     Select Case menustate
                         Case 1
