@@ -68,10 +68,9 @@ Public Class internettv
             Dim a As Short
             Dim b As Short
             Dim found As Boolean
-            Dim test As String()
-            Dim mitem As Bitmap
+            Dim itemParts As String()
+            Dim logo As Bitmap
             Dim menustate As Short
-            Dim test2 As String()
             Dim bb As Short
             Dim aa As Short
             Dim c As Short
@@ -161,23 +160,23 @@ Public Class internettv
                             ' in the Case 2 branch. The text before the first colon is parsed to
                             ' Short and used as the ChannelArray index, so "12:Name Long name"
                             ' selects ChannelArray(12).
-                            test = Split(lstItem.SelectedItem, ":")
-                            InternettvPlayer.URL = ChannelArray(CShort(test(0))).medialink
+                            itemParts = Split(lstItem.SelectedItem, ":")
+                            InternettvPlayer.URL = ChannelArray(CShort(itemParts(0))).medialink
                             ' The logo is read from a file named after the channel plus ".BMP",
                             ' relative to the current directory. If that file cannot be opened,
                             ' the logo stays blank and the labels below still show the channel.
                             Try
-                                mitem = New Bitmap(ChannelArray(CShort(test(0))).channelname & ".BMP")
+                                logo = New Bitmap(ChannelArray(CShort(itemParts(0))).channelname & ".BMP")
                             Catch ex As Exception
-                                mitem = Nothing
+                                logo = Nothing
                             End Try
                             ' The previous logo is released so its file is not kept open.
                             If imgLogo.Image IsNot Nothing Then imgLogo.Image.Dispose()
-                            imgLogo.Image = mitem
-                            lblChannelName.Text = ChannelArray(CShort(test(0))).channelname
-                            lblLongname.Text = ChannelArray(CShort(test(0))).longname
-                            lblURL.Text = ChannelArray(CShort(test(0))).url
-                            lblDescription.Text = ChannelArray(CShort(test(0))).description
+                            imgLogo.Image = logo
+                            lblChannelName.Text = ChannelArray(CShort(itemParts(0))).channelname
+                            lblLongname.Text = ChannelArray(CShort(itemParts(0))).longname
+                            lblURL.Text = ChannelArray(CShort(itemParts(0))).url
+                            lblDescription.Text = ChannelArray(CShort(itemParts(0))).description
                             pnlGuide.Visible = False
                     End Select
                 ' Right does the same as Enter, so change the two branches together.
@@ -217,19 +216,19 @@ Public Class internettv
                             lstItem.Enabled = True
 
                         Case 3
-                            test2 = Split(lstItem.SelectedItem, ":")
-                            InternettvPlayer.URL = ChannelArray(CShort(test2(0))).medialink
+                            itemParts = Split(lstItem.SelectedItem, ":")
+                            InternettvPlayer.URL = ChannelArray(CShort(itemParts(0))).medialink
                             Try
-                                mitem = New Bitmap(ChannelArray(CShort(test2(0))).channelname & ".BMP")
+                                logo = New Bitmap(ChannelArray(CShort(itemParts(0))).channelname & ".BMP")
                             Catch ex As Exception
-                                mitem = Nothing
+                                logo = Nothing
                             End Try
                             If imgLogo.Image IsNot Nothing Then imgLogo.Image.Dispose()
-                            imgLogo.Image = mitem
-                            lblChannelName.Text = ChannelArray(CShort(test2(0))).channelname
-                            lblLongname.Text = ChannelArray(CShort(test2(0))).longname
-                            lblURL.Text = ChannelArray(CShort(test2(0))).url
-                            lblDescription.Text = ChannelArray(CShort(test2(0))).description
+                            imgLogo.Image = logo
+                            lblChannelName.Text = ChannelArray(CShort(itemParts(0))).channelname
+                            lblLongname.Text = ChannelArray(CShort(itemParts(0))).longname
+                            lblURL.Text = ChannelArray(CShort(itemParts(0))).url
+                            lblDescription.Text = ChannelArray(CShort(itemParts(0))).description
                             pnlGuide.Visible = False
                     End Select
 
@@ -317,7 +316,7 @@ Public Class internettv
         txtkey.Focus()
     End Sub
 
-    Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlGuide.Paint
+    Private Sub pnlGuide_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles pnlGuide.Paint
 
     End Sub
 
