@@ -1,9 +1,6 @@
 Option Strict Off
 Option Explicit On
 
-Imports system.io.filestream
-Imports system.io.streamwriter
-
 Public Class intro
     Inherits System.Windows.Forms.Form
 
@@ -43,7 +40,7 @@ Public Class intro
             ' therefore stops at the first blank line or at the end of the file, and any rows
             ' after a blank line are ignored.
             Do Until line = ""
-                line = (sr.ReadLine())
+                line = sr.ReadLine()
 
                 maxchannels = maxchannels + 1
 
@@ -101,7 +98,7 @@ Public Class intro
 
                         ' The bar advances one step per named row and stops at 100, because
                         ' setting Value above Maximum throws.
-                        If (ProgressBar1.Value < 100) Then
+                        If ProgressBar1.Value < ProgressBar1.Maximum Then
                             ProgressBar1.Value = ProgressBar1.Value + 1
                         End If
                     End If
@@ -206,7 +203,7 @@ Public Class intro
     End Sub
 
 
-    Private Sub btnInternetRadio_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInternetRadio.Click
+    Private Sub btnInternetRadio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInternetRadio.Click
         Dim newform As New internettv
         Try
             SoundPlayer.URL = "http://www.tvportal.example/content/program/internetradio.wav"
