@@ -28,7 +28,7 @@ Public Class internettv
                 If ChannelArray(a).type = theType Then
                     found = False
                     For b = 0 To lstCategory.Items.Count - 1
-                        If lstCategory.Items(b) = (ChannelArray(a).category) Then
+                        If lstCategory.Items(b) = ChannelArray(a).category Then
                             found = True
                         End If
                     Next
