@@ -32,7 +32,7 @@ Public Class intro
             ' Download a File
             myclient.DownloadFile("http://www.tvportal.example/content/freeiptv.csv", "freeiptv.csv")
             sr = New System.IO.StreamReader("freeiptv.csv")
-            Dim lines() As String
+            Dim fields() As String
 
             ProgressBar1.Maximum = 100
 
@@ -46,10 +46,10 @@ Public Class intro
 
 
                 If line <> "" Then
-                    lines = Split(line, ",")
-                    ' A row without a comma has no lines(1). It throws here, outside the inner
+                    fields = Split(line, ",")
+                    ' A row without a comma has no fields(1). It throws here, outside the inner
                     ' Try, and ends the whole load.
-                    If lines(1) <> "" Then
+                    If fields(1) <> "" Then
                         Dim fileInfo As System.IO.FileInfo
 
                         Try
@@ -57,11 +57,11 @@ Public Class intro
                             ' This rejects names that resolve outside the working folder, such as
                             ' "..\x". A logo file that is already present is reused rather than
                             ' downloaded again.
-                            If IsInsideFolder(".", lines(1) & ".BMP") Then
-                                fileInfo = New System.IO.FileInfo(lines(1) & ".BMP")
+                            If IsInsideFolder(".", fields(1) & ".BMP") Then
+                                fileInfo = New System.IO.FileInfo(fields(1) & ".BMP")
                                 If fileInfo.Exists Then
                                 Else
-                                    myclient.DownloadFile("http://www.tvportal.example/content/logos/" & lines(1) & ".BMP", lines(1) & ".BMP")
+                                    myclient.DownloadFile("http://www.tvportal.example/content/logos/" & fields(1) & ".BMP", fields(1) & ".BMP")
                                 End If
                             End If
 
@@ -69,27 +69,27 @@ Public Class intro
                             Dim theNum As Integer
                             ' The first column is the index into ChannelArray, so two rows with
                             ' the same id overwrite each other.
-                            theNum = Int(lines(0))
-                            ChannelArray(theNum).id = lines(0)
-                            ChannelArray(theNum).channelname = lines(1)
-                            ChannelArray(theNum).medialink = lines(2)
-                            ChannelArray(theNum).url = lines(3)
-                            ChannelArray(theNum).bitrate = lines(4)
-                            ChannelArray(theNum).longname = lines(5)
-                            ChannelArray(theNum).type = lines(6)
-                            ChannelArray(theNum).category = lines(7)
-                            ChannelArray(theNum).subcategory = lines(8)
-                            ChannelArray(theNum).length = lines(9)
-                            ChannelArray(theNum).stars = lines(10)
-                            ChannelArray(theNum).rated = lines(11)
-                            ChannelArray(theNum).dateadded = lines(12)
-                            ChannelArray(theNum).dateupdated = lines(13)
-                            ChannelArray(theNum).login = lines(14)
-                            ChannelArray(theNum).password = lines(15)
+                            theNum = Int(fields(0))
+                            ChannelArray(theNum).id = fields(0)
+                            ChannelArray(theNum).channelname = fields(1)
+                            ChannelArray(theNum).medialink = fields(2)
+                            ChannelArray(theNum).url = fields(3)
+                            ChannelArray(theNum).bitrate = fields(4)
+                            ChannelArray(theNum).longname = fields(5)
+                            ChannelArray(theNum).type = fields(6)
+                            ChannelArray(theNum).category = fields(7)
+                            ChannelArray(theNum).subcategory = fields(8)
+                            ChannelArray(theNum).length = fields(9)
+                            ChannelArray(theNum).stars = fields(10)
+                            ChannelArray(theNum).rated = fields(11)
+                            ChannelArray(theNum).dateadded = fields(12)
+                            ChannelArray(theNum).dateupdated = fields(13)
+                            ChannelArray(theNum).login = fields(14)
+                            ChannelArray(theNum).password = fields(15)
                             ' A row with fewer than 17 fields throws at the first missing one. The
                             ' fields assigned before it stay set and the rest of the row is
                             ' skipped.
-                            ChannelArray(theNum).description = lines(16)
+                            ChannelArray(theNum).description = fields(16)
 
 
                         Catch ex As Exception
