@@ -71,10 +71,7 @@ Public Class internettv
             Dim itemParts As String()
             Dim logo As Bitmap
             Dim menustate As Short
-            Dim bb As Short
-            Dim aa As Short
             Dim c As Short
-            Dim cc As Short
 
 
             ' Exactly one list is enabled at a time, and that list sets the guide level. Any other
@@ -124,8 +121,8 @@ Public Class internettv
                             For a = 1 To maxchannels
                                 If (ChannelArray(a).type = theType) And (lstCategory.SelectedItem = ChannelArray(a).category) Then
                                     found = False
-                                    For bb = 0 To lstSubCategory.Items.Count - 1
-                                        If lstSubCategory.Items(bb) = ChannelArray(a).subcategory Then
+                                    For b = 0 To lstSubCategory.Items.Count - 1
+                                        If lstSubCategory.Items(b) = ChannelArray(a).subcategory Then
                                             found = True
                                         End If
                                     Next
@@ -185,16 +182,16 @@ Public Class internettv
                     Select Case menustate
                         Case 1
                             lstSubCategory.Items.Clear()
-                            For aa = 1 To maxchannels
-                                If (ChannelArray(aa).type = theType) And (lstCategory.SelectedItem = ChannelArray(aa).category) Then
+                            For a = 1 To maxchannels
+                                If (ChannelArray(a).type = theType) And (lstCategory.SelectedItem = ChannelArray(a).category) Then
                                     found = False
                                     For b = 0 To lstSubCategory.Items.Count - 1
-                                        If lstSubCategory.Items(b) = ChannelArray(aa).subcategory Then
+                                        If lstSubCategory.Items(b) = ChannelArray(a).subcategory Then
                                             found = True
                                         End If
                                     Next
                                     If Not found Then
-                                        lstSubCategory.Items.Add(ChannelArray(aa).subcategory)
+                                        lstSubCategory.Items.Add(ChannelArray(a).subcategory)
                                     End If
                                 End If
                             Next
@@ -204,9 +201,9 @@ Public Class internettv
 
                         Case 2
                             lstItem.Items.Clear()
-                            For cc = 1 To maxchannels
-                                If (ChannelArray(cc).type = theType) And (lstCategory.SelectedItem = ChannelArray(cc).category) And (lstSubCategory.SelectedItem = ChannelArray(cc).subcategory) Then
-                                    lstItem.Items.Add(ChannelArray(cc).id & ":" & ChannelArray(cc).channelname & " " & ChannelArray(cc).longname)
+                            For c = 1 To maxchannels
+                                If (ChannelArray(c).type = theType) And (lstCategory.SelectedItem = ChannelArray(c).category) And (lstSubCategory.SelectedItem = ChannelArray(c).subcategory) Then
+                                    lstItem.Items.Add(ChannelArray(c).id & ":" & ChannelArray(c).channelname & " " & ChannelArray(c).longname)
                                 End If
                             Next
 
